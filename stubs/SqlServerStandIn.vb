@@ -68,13 +68,10 @@ Public NotInheritable Class StandInCommand
         Return inner.ExecuteReader(behavior)
     End Function
 
-    Public Overrides Function ExecuteNonQuery() As Integer
-        Return inner.ExecuteNonQuery()
-    End Function
-
-    Public Overrides Function ExecuteScalar() As Object
-        Return inner.ExecuteScalar()
-    End Function
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing Then inner.Dispose()
+        MyBase.Dispose(disposing)
+    End Sub
 
     ' Not called by the module.
     Public Overrides Property CommandTimeout As Integer
@@ -83,16 +80,19 @@ Public NotInheritable Class StandInCommand
     Public Overrides Property DesignTimeVisible As Boolean
     Public Overrides Property UpdatedRowSource As UpdateRowSource
 
+    Public Overrides Function ExecuteNonQuery() As Integer
+        Return inner.ExecuteNonQuery()
+    End Function
+
+    Public Overrides Function ExecuteScalar() As Object
+        Return inner.ExecuteScalar()
+    End Function
+
     Public Overrides Sub Cancel()
         inner.Cancel()
     End Sub
 
     Public Overrides Sub Prepare()
         inner.Prepare()
-    End Sub
-
-    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
-        If disposing Then inner.Dispose()
-        MyBase.Dispose(disposing)
     End Sub
 End Class
