@@ -140,7 +140,7 @@ Public Class RMAViewTran
             mQuery &= "b.TranNo,b.LocaCode,e.LocaDesc,"
             ' Quantity is negated after applying drcrsign. A line with qty 5 and drcrsign -1 shows
             ' as 5; with drcrsign 1 it shows as -5.
-            mQuery &= "b.ItemCode,d.ItemDesc,d.PkngUnit,b.qty*b.drcrsign*-1 as Qty "
+            mQuery &= "b.ItemCode,d.ItemDesc,d.PkngUnit,b.qty*b.drcrsign*-1 as Qty,b.NetAmnt*b.drcrsign*-1 as NetAmnt "
             mQuery &= "from ((((glmast a "
             mQuery &= "inner join ictran b on b.brancode=a.brancode and b.vochtype=a.vochtype and b.vochno=a.vochno) "
             mQuery &= "left join glaccts c on c.acctcode=a.corrcode) "
@@ -175,8 +175,8 @@ Public Class RMAViewTran
         Else
             mQuery = "select a.VochDate,a.VochType,a.VochNo,a.InvcType,a.corrcode as PrtyCode,c.acctdesc as PrtyName,a.RefNo,"
             ' This uses the same sign rule as the detail query. Grouping on the voucher header
-            ' columns gives one line per voucher with its summed quantity.
-            mQuery &= "sum(b.qty*b.drcrsign)*-1 as Qty "
+            ' columns gives one line per voucher with its summed quantity and net amount.
+            mQuery &= "sum(b.qty*b.drcrsign)*-1 as Qty,sum(b.netamnt*b.drcrsign)*-1 as NetAmnt "
             mQuery &= "from ((((glmast a "
             mQuery &= "inner join ictran b on b.brancode=a.brancode and b.vochtype=a.vochtype and b.vochno=a.vochno) "
             mQuery &= "left join glaccts c on c.acctcode=a.corrcode) "
@@ -215,8 +215,8 @@ Public Class RMAViewTran
         ' shows.
         tqty.Text = dtTable.Compute("sum(qty)", "") : tamount.Text = dtTable.Compute("sum(netamnt)", "")
         On Error GoTo 0
-        ' Print stays enabled only while the grid has rows.
-        If DataGridView1.RowCount > 0 Then
+        ' Print stays enabled only while the grid has rows and the user's access allows printing.
+        If DataGridView1.RowCount > 0 And AlowPrnt Then
             cmdPrnt.Enabled = True
         Else
             cmdPrnt.Enabled = False

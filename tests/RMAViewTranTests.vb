@@ -92,6 +92,12 @@ Public Class RMAViewTranTests
         Assert.Equal(AllShown, Shown())
         Assert.Equal("-2", f.tqty.Text)
         Assert.True(f.cmdPrnt.Enabled)
+        ' An access string that denies printing (position 4) keeps Print disabled.
+        sAccess = "1110"
+        Using g As New RMAViewTran
+            g.Show() : g.cmdShowReport.PerformClick()
+            Assert.False(g.cmdPrnt.Enabled)
+        End Using
     End Sub
 
     <Fact>
