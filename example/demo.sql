@@ -9,9 +9,9 @@ insert into glmast values
  (1, 'RMARET', 2, date('now', 'localtime'), 'RMA', 'C002', 'RMA-1002', null, 0),
  (1, 'RMAISS', 1, date('now', 'localtime'), 'RMA', 'C001', 'RMA-1001', 1, 0),
  (1, 'RMAISS', 2, date('now', 'localtime'), 'RMA', 'C002', 'RMA-1003', null, 1);
-insert into ictran (brancode, vochtype, vochno, tranno, locacode, itemcode, qty, drcrsign) values
- (1, 'RMARET', 1, 1, 'L01', 'I001', 2, 1),
- (1, 'RMARET', 2, 1, 'L01', 'I001', 1, 1),
- (1, 'RMARET', 2, 2, 'L01', 'I002', 3, 1),
- (1, 'RMAISS', 1, 1, 'L01', 'I001', 2, -1),
- (1, 'RMAISS', 2, 1, 'L01', 'I002', 1, -1);
+insert into ictran (brancode, vochtype, vochno, tranno, locacode, itemcode, qty, drcrsign, netamnt) values
+ (1, 'RMARET', 1, 1, 'L01', 'I001', 2, 1, 500),
+ (1, 'RMARET', 2, 1, 'L01', 'I001', 1, 1, 250),
+ (1, 'RMARET', 2, 2, 'L01', 'I002', 3, 1, 450),
+ (1, 'RMAISS', 1, 1, 'L01', 'I001', 2, -1, 500),
+ (1, 'RMAISS', 2, 1, 'L01', 'I002', 1, -1, 150);
