@@ -23,7 +23,7 @@ Public Class RMAViewTran
         End Select
     End Function
 
-    Private Sub GLChrtCtrl_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub RMAViewTran_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         Dim r As Rectangle = Screen.FromControl(Me).WorkingArea
         ' The form is re-centred on the working area after every resize. For example, with a
         ' working area 1040 high and a form 673 high, the top is CInt(520 - 336.5) = CInt(183.5) =
@@ -32,7 +32,7 @@ Public Class RMAViewTran
         Me.Left = r.Left + CInt((r.Width / 2) - (Me.Width / 2))
     End Sub
 
-    Private Sub GLTranlist_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub RMAViewTran_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Access flags, remembered dates and the project list are set up only on the first Load.
         ' The document type list below is rebuilt on every Load.
         If ActiInit <= 0 Then
@@ -77,12 +77,12 @@ Public Class RMAViewTran
         projdesc.Text = ""
     End Sub
 
-    Private Sub h_acctcdfm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles h_itemcdfm.Click
+    Private Sub h_itemcdfm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles h_itemcdfm.Click
         itemcdfm.Text = HelpShow("itemcode", Me.Name, itemcdfm.Text, "itemcode")
         itemcdfm.Focus()
     End Sub
 
-    Private Sub acctcdfm_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles itemcdfm.KeyDown
+    Private Sub itemcdfm_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles itemcdfm.KeyDown
         If e.KeyCode = Keys.F2 Then
             itemcdfm.Text = HelpShow("itemcode", Me.Name, itemcdfm.Text, "itemcode")
             itemcdfm.Focus()
@@ -223,7 +223,7 @@ Public Class RMAViewTran
         End If
     End Sub
 
-    Private Sub GLTranlist_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+    Private Sub RMAViewTran_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
         Me.Cursor = Cursors.Default
     End Sub
 
@@ -266,7 +266,7 @@ Public Class RMAViewTran
         End If
     End Sub
 
-    Private Sub cmdPrnt_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrnt.Click
+    Private Sub cmdPrnt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrnt.Click
         misErrors = Nothing
         If misErrors > 0 Then Exit Sub
         ' An empty grid shows a message instead of producing an empty report.
