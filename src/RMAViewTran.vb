@@ -12,7 +12,7 @@ Public Class RMAViewTran
             Case Keys.Enter
                 ' Enter moves to the next control only for these exact types. A subclass has a
                 ' different type name and keeps the normal Enter handling.
-                Dim s As String = Me.ActiveControl.GetType.Name.Trim.ToString.ToUpper
+                Dim s As String = Me.ActiveControl.GetType.Name.Trim.ToUpper
                 If s = "TextBox".ToUpper Then : SendKeys.Send("{tab}") : Return True
                 ElseIf s = "ComboBox".ToUpper Then : SendKeys.Send("{tab}") : Return True
                 ElseIf s = "DateTimePicker".ToUpper Then : SendKeys.Send("{tab}") : Return True
@@ -53,8 +53,8 @@ Public Class RMAViewTran
 
             ' The stored strings are reformatted before being assigned to the pickers, so they
             ' must parse as dates.
-            datefm.Value = Format(mdatefm, sDtFormatMMM).ToString
-            dateto.Value = Format(mdateto, sDtFormatMMM).ToString
+            datefm.Value = Format(mdatefm, sDtFormatMMM)
+            dateto.Value = Format(mdateto, sDtFormatMMM)
 
             bindprojects()
         End If
@@ -66,11 +66,9 @@ Public Class RMAViewTran
     End Sub
 
     Private Sub bindprojects()
-        Dim kkstk As DataTable
-        kkstk = GetProjects()
         projdesc.DisplayMember = "projdesc"
         projdesc.ValueMember = "projcode"
-        projdesc.DataSource = kkstk.DefaultView
+        projdesc.DataSource = GetProjects().DefaultView
         ' No project is preselected. The project filter applies only when the combo text is
         ' non-empty.
         projdesc.SelectedIndex = -1
@@ -116,8 +114,8 @@ Public Class RMAViewTran
     Private Sub cmdShowReport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdShowReport.Click
         ' The picker values become the module dates used by the query. They are saved in sDtQuery
         ' form so the next Load can restore them.
-        mdatefm = Format(datefm.Value, sDtFormatMMM).ToString
-        mdateto = Format(dateto.Value, sDtFormatMMM).ToString
+        mdatefm = Format(datefm.Value, sDtFormatMMM)
+        mdateto = Format(dateto.Value, sDtFormatMMM)
         ' A failed save of the remembered dates is ignored and does not stop the report.
         On Error Resume Next
         System.IO.File.WriteAllText(sStartupPath & "\parameters\" & "datefm.txt", Format(mdatefm, sDtQuery))
